@@ -3,7 +3,7 @@ Imports System.Security.Cryptography
 Imports System.Text
 
 
-Module public_dim
+Public Module public_dim
     Public addresapi As String = "https://service.example/api-user/ChekBank.php"
     Public addrestrack As String = "https://ve.cbi.ir/TasRequest.aspx"
     Public encrypted As String
