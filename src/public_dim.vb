@@ -34,7 +34,7 @@ Public Module public_dim
         csEncrypt.Close()
         Return Convert.ToBase64String(encrypted, 0, encrypted.Length)
     End Function
-    Public Function NumberEN(ByRef NU As String) As String
+    Public Function NumberEN(ByVal NU As String) As String
         Dim NUa As String = ""
         Dim z As String = NU
         For i As Integer = 1 To 11
