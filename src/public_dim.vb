@@ -36,9 +36,9 @@ Public Module public_dim
     End Function
     Public Function NumberEN(ByVal NU As String) As String
         Dim NUa As String = ""
-        Dim z As String = NU
+        Dim original As String = NU
         For i As Integer = 1 To 11
-            NU = Mid(z, i, 1)
+            NU = Mid(original, i, 1)
             NU = NU.Replace("٠", "0").Replace("١", "1").Replace("٢", "2").Replace("٣", "3").Replace("٤", "4").Replace("٥", "5").Replace("٦", "6").Replace("٧", "7").Replace("٨", "8").Replace("٩", "9")
             NU = NU.Replace("۰", "0").Replace("۱", "1").Replace("۲", "2").Replace("۳", "3").Replace("۴", "4").Replace("۵", "5").Replace("۶", "6").Replace("۷", "7").Replace("۸", "8").Replace("۹", "9")
             NUa += NU
